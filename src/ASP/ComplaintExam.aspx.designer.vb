@@ -10,6 +10,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class emr_complaintexam_aspx
         Inherits Global.EMR_ComplaintExam
+        Implements System.Web.SessionState.IRequiresSessionState
 
         Private Shared __initialized As Boolean
         Private Shared __stringResource As Object
@@ -1745,6 +1746,7 @@ Namespace ASP
         <DebuggerNonUserCode()>
         Private Sub __BuildControlTree(ByVal __ctrl As emr_complaintexam_aspx)
             Me.InitializeCulture()
+            __ctrl.EnableEventValidation = False
             Dim form As HtmlForm = Me.__BuildControlMedicalHistory()
             Dim parser As IParserAccessor = __ctrl
             parser.AddParsedSubObject(form)
