@@ -2,8 +2,6 @@
 ' It asks for no password: it sets the four session values that the real sign-in sets (HoCode, UserCode,
 ' UserName, DoCode) for the person who signs in and sends them back to the page they asked for.
 ' Mapped at ~/Login.aspx in web.config; GenFunction.CheckSession sends requests without a session here.
-Imports System.Web
-Imports System.Web.SessionState
 
 Public Class SignInStub
     Implements IHttpHandler, IRequiresSessionState

@@ -1,7 +1,3 @@
-Imports System.Configuration
-Imports System.Globalization
-Imports Npgsql
-
 Namespace Cylaza.Mediware.CAS.Core
     ' Database helper for the "EMR" connection; SQL refers to the values as @p0, @p1, ... in argument order.
     Public Class ClassDbFunctions

@@ -1,5 +1,3 @@
-Imports Cylaza.Mediware.CAS.Domain
-
 Namespace Cylaza.Mediware.CAS.Core
     ' Complaint/exam items (emr_item, emr_doctor_item), the entries saved per consultation (emr_complaint) and templates (emr_template).
     Public Class EMRItemBLL

@@ -1,6 +1,3 @@
-Imports System.IO
-Imports System.Web
-
 Namespace Cylaza.Mediware.CAS.Core
     ' General page helpers: session check, error log, date parsing.
     Public Class GenFunction

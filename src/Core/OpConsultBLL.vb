@@ -1,5 +1,3 @@
-Imports Cylaza.Mediware.CAS.Domain
-
 Namespace Cylaza.Mediware.CAS.Core
     ' Outpatient consultations (op_consultation) and the visit status flags (visit).
     Public Class OpConsultBLL

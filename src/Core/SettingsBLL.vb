@@ -1,5 +1,3 @@
-Imports Cylaza.Mediware.CAS.Domain
-
 Namespace Cylaza.Mediware.CAS.Core
     ' Doctor and hospital settings (doctor_settings, hospital_settings).
     Public Class SettingsBLL
