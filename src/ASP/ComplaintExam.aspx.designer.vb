@@ -1127,7 +1127,7 @@ Namespace ASP
             target.SetDataBoundString(5, Convert.ToString(IIf(Container.DataItem("Height") = 0, "", Val(Container.DataItem("Height"))), CultureInfo.CurrentCulture))
             target.SetDataBoundString(6, Convert.ToString(IIf(Container.DataItem("BMI") = 0, "", Val(Container.DataItem("BMI"))), CultureInfo.CurrentCulture))
             target.SetDataBoundString(7, Convert.ToString(IIf(Container.DataItem("BSA") = 0, "", Val(Container.DataItem("BSA"))), CultureInfo.CurrentCulture))
-            target.SetDataBoundString(8, Convert.ToString(IIf(IsDBNull(Container.DataItem("USERNAME")), "", "By " & StrConv(Container.DataItem("USERNAME"), VbStrConv.ProperCase)), CultureInfo.CurrentCulture))
+            target.SetDataBoundString(8, Convert.ToString(If(IsDBNull(Container.DataItem("USERNAME")), "", "By " & StrConv(Container.DataItem("USERNAME"), VbStrConv.ProperCase)), CultureInfo.CurrentCulture))
         End Sub
 
         <DebuggerNonUserCode()>
@@ -1225,7 +1225,7 @@ Namespace ASP
             target.SetDataBoundString(4, Convert.ToString(IIf(Container.DataItem("HIPC") = 0, "", Val(Container.DataItem("HIPC"))), CultureInfo.CurrentCulture))
             target.SetDataBoundString(5, Convert.ToString(IIf(Container.DataItem("MIDARMC") = 0, "", Val(Container.DataItem("MIDARMC"))), CultureInfo.CurrentCulture))
             target.SetDataBoundString(6, Convert.ToString(IIf(Container.DataItem("HEADNECKC") = 0, "", Val(Container.DataItem("HEADNECKC"))), CultureInfo.CurrentCulture))
-            target.SetDataBoundString(7, Convert.ToString(IIf(IsDBNull(Container.DataItem("USERNAME")), "", "By " & StrConv(Container.DataItem("USERNAME"), VbStrConv.ProperCase)), CultureInfo.CurrentCulture))
+            target.SetDataBoundString(7, Convert.ToString(If(IsDBNull(Container.DataItem("USERNAME")), "", "By " & StrConv(Container.DataItem("USERNAME"), VbStrConv.ProperCase)), CultureInfo.CurrentCulture))
         End Sub
 
         <DebuggerNonUserCode()>
@@ -1319,7 +1319,7 @@ Namespace ASP
             target.SetDataBoundString(2, Convert.ToString(IIf(Container.DataItem("BGLEVEL") = 0, "", Val(Container.DataItem("BGLEVEL"))), CultureInfo.CurrentCulture))
             target.SetDataBoundString(3, Convert.ToString(IIf(Container.DataItem("PAINSCORE") = 0, "", Val(Container.DataItem("PAINSCORE"))), CultureInfo.CurrentCulture))
             target.SetDataBoundString(4, Convert.ToString(IIf(Container.DataItem("EWS") = 0, "", Val(Container.DataItem("EWS"))), CultureInfo.CurrentCulture))
-            target.SetDataBoundString(5, Convert.ToString(IIf(IsDBNull(Container.DataItem("USERNAME")), "", "By " & StrConv(Container.DataItem("USERNAME"), VbStrConv.ProperCase)), CultureInfo.CurrentCulture))
+            target.SetDataBoundString(5, Convert.ToString(If(IsDBNull(Container.DataItem("USERNAME")), "", "By " & StrConv(Container.DataItem("USERNAME"), VbStrConv.ProperCase)), CultureInfo.CurrentCulture))
         End Sub
 
         <DebuggerNonUserCode()>
