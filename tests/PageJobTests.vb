@@ -11,7 +11,7 @@ Public Class PageJobTests
         Db.Exec("INSERT INTO op_consultation (visit_slno, pt_no, docode, visit_date) VALUES ('V1', 'P1', 'D1', '2026-12-15'), ('V0', 'P1', 'D1', '2026-11-01')")
         Db.Exec("INSERT INTO emr_complaint (opn_key, item_type, line_no, serial_no, description, period, period_type, remarks) VALUES " &
                 "(1, 1, 1, 1, 'Fever', 2, 2, 'since monday'), (2, 1, 1, 3, 'Headache', 1, 4, 'last month')")
-        Db.Exec("INSERT INTO vitals (pt_no, ent_date, username, temperature, pulse, spo2) VALUES ('P1', '2026-12-15 09:30', 'nurse one', 38.5, 96, 97)")
+        Db.Exec("INSERT INTO vitals (pt_no, ent_date, username, temperature, pulse, spo2) VALUES ('P1', '2026-12-15 09:30', 'nurse one', 38.5, 96, 97), ('P1', '2026-12-15 11:00', NULL, 37.9, 0, 0)")
         Dim Page As New Browser
         Page.Open("1")
         Assert.Contains("<label id=""lblTitle"">Chief Complaints</label>", Page.Html)
@@ -22,7 +22,7 @@ Public Class PageJobTests
         Assert.Equal("since monday", Page.Fields()(Page.Name("txtDetails")))
         Assert.Equal("2", Page.Fields()(Page.Name("cmbPeriodType")))
         Assert.Matches("id=""divPrevious_Entries""[\s\S]*Headache[\s\S]*last month", Page.Html)
-        Assert.Matches("id=""divVitals""[\s\S]*38\.5[\s\S]*By Nurse One", Page.Html)
+        Assert.Matches("id=""divVitals""[\s\S]*37\.9[\s\S]*38\.5[\s\S]*By Nurse One", Page.Html)
     End Sub
 
     <Fact>
