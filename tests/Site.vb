@@ -25,21 +25,21 @@ Public Class Browser
         Return Html
     End Function
 
-    ' Posts the current form with Target as the control that raised the postback; Changes set fields (Nothing removes one).
+    ' Posts the current form with Target as the control that raised the postback; Changes set fields (Nothing leaves one out).
     Public Function PostBack(ByVal Target As String, Optional ByVal Changes As Dictionary(Of String, String) = Nothing) As String
         Dim Form As Dictionary(Of String, String) = Fields()
         Form("__EVENTTARGET") = Target
         Form("__EVENTARGUMENT") = ""
         If Changes IsNot Nothing Then
             For Each Change In Changes
-                If Change.Value Is Nothing Then Form.Remove(Change.Key) Else Form(Change.Key) = Change.Value
+                Form(Change.Key) = Change.Value
             Next
         End If
         Return Send(Url, Form)
     End Function
 
     Public Function Send(ByVal Path As String, ByVal Form As Dictionary(Of String, String)) As String
-        Dim Response As HttpResponseMessage = Client.PostAsync(Path, New FormUrlEncodedContent(Form)).Result
+        Dim Response As HttpResponseMessage = Client.PostAsync(Path, New FormUrlEncodedContent(Form.Where(Function(f) f.Value IsNot Nothing))).Result
         Html = Response.Content.ReadAsStringAsync().Result
         Return Html
     End Function
@@ -49,15 +49,16 @@ Public Class Browser
         Return Client.PostAsync(Path, Content).Result.Content.ReadAsStringAsync().Result
     End Function
 
-    ' The form's fields as a browser submits them: text and hidden inputs, ticked boxes, textareas, selected options.
+    ' The form's fields in the document's order, as a browser submits them: text and hidden inputs, ticked boxes
+    ' (an unticked one holds Nothing and is left out), textareas, selected options.
     Public Function Fields() As Dictionary(Of String, String)
         Dim Result As New Dictionary(Of String, String)
         For Each Tag As Match In Regex.Matches(Html, "<input\b[^>]*>")
             Dim A As Dictionary(Of String, String) = Attributes(Tag.Value)
             Dim Type As String = If(A.ContainsKey("type"), A("type"), "text")
             If Not A.ContainsKey("name") OrElse {"button", "submit", "image"}.Contains(Type) Then Continue For
-            If (Type = "checkbox" OrElse Type = "radio") AndAlso Not A.ContainsKey("checked") Then Continue For
             Result(A("name")) = If(A.ContainsKey("value"), A("value"), If(Type = "checkbox", "on", ""))
+            If (Type = "checkbox" OrElse Type = "radio") AndAlso Not A.ContainsKey("checked") Then Result(A("name")) = Nothing
         Next
         For Each Tag As Match In Regex.Matches(Html, "<textarea\b([^>]*)>(.*?)</textarea>", RegexOptions.Singleline)
             Result(Attributes(Tag.Groups(1).Value)("name")) = WebUtility.HtmlDecode(Regex.Replace(Tag.Groups(2).Value, "^\r?\n", ""))
