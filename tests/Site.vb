@@ -9,16 +9,16 @@ Public Class Browser
     Public Url As String
     Private ReadOnly Client As HttpClient
 
-    Public Sub New(Optional ByVal DoCode As String = "D1", Optional ByVal SignIn As Boolean = True)
+    Public Sub New(Optional ByVal SignIn As Boolean = True)
         Client = New HttpClient(New HttpClientHandler With {.CookieContainer = New CookieContainer}) With {.BaseAddress = New Uri(Site)}
         If SignIn Then
-            Send("/Login.aspx", New Dictionary(Of String, String) From {{"HoCode", "1"}, {"UserCode", "U1"}, {"UserName", "Test User"}, {"DoCode", DoCode}})
+            Send("/Login.aspx", New Dictionary(Of String, String) From {{"HoCode", "1"}, {"UserCode", "U1"}, {"UserName", "Test User"}, {"DoCode", "D1"}})
         End If
     End Sub
 
-    ' Opens the page for visit V1 of patient P1 with doctor D1; Extra adds query values.
-    Public Function Open(ByVal Type As String, Optional ByVal Extra As String = "", Optional ByVal OnDate As String = VisitDate) As String
-        Url = "/EMR/ComplaintExam.aspx?Type=" & Type & "&VisitNo=V1&pt_no=P1&DoCode=D1&VisitDate=" & OnDate & Extra
+    ' Opens the page for visit V1 of patient P1 with doctor D1.
+    Public Function Open(ByVal Type As String, Optional ByVal OnDate As String = VisitDate) As String
+        Url = "/EMR/ComplaintExam.aspx?Type=" & Type & "&VisitNo=V1&pt_no=P1&DoCode=D1&VisitDate=" & OnDate
         Dim Response As HttpResponseMessage = Client.GetAsync(Url).Result
         Url = Response.RequestMessage.RequestUri.PathAndQuery
         Html = Response.Content.ReadAsStringAsync().Result
@@ -49,8 +49,8 @@ Public Class Browser
         Return Client.PostAsync(Path, Content).Result.Content.ReadAsStringAsync().Result
     End Function
 
-    ' The form's fields in the document's order, as a browser submits them: text and hidden inputs, ticked boxes
-    ' (an unticked one holds Nothing and is left out), textareas, selected options.
+    ' The form's fields as a browser submits them: text and hidden inputs and ticked boxes in the document's order
+    ' (an unticked box keeps its place with Nothing and is left out), then textareas and selected options.
     Public Function Fields() As Dictionary(Of String, String)
         Dim Result As New Dictionary(Of String, String)
         For Each Tag As Match In Regex.Matches(Html, "<input\b[^>]*>")
