@@ -253,6 +253,8 @@ Partial Class EMR_ComplaintExam
                             rptRows("ItemSlno") = DtDynItem.Rows(iIndex).Item("ITEMSLNO")
                             rptRows("Period") = DtDynItem.Rows(iIndex).Item("PERIOD")
                             rptRows("PeriodType") = DtDynItem.Rows(iIndex).Item("PERIODTYPE")
+                            rptRows("EDC_CONTROLTYPE") = DtDynItem.Rows(iIndex).Item("EDC_CONTROLTYPE")
+                            rptRows("EDC_CONTROLDATA") = DtDynItem.Rows(iIndex).Item("EDC_CONTROLDATA")
                             rptRows("EDN_ORDER") = Val(DtDynItem.Rows(iIndex).Item("EDN_ORDER").ToString)
                             lngprevItem = DtDynItem.Rows(iIndex).Item("ITEMSLNO")
                             DtDyn = oEMRItemBll1.LoadPrevData(Request("DoCode"), lngprevItem)
