@@ -540,7 +540,7 @@ Partial Class EMR_ComplaintExam
                 Case Else
                     If Len(Request("MenuName")) > 0 Then
                         lblTitle.InnerText = Request("MenuName")
-                        CType(rptComplaintExam.Controls(0).Controls(0).FindControl("lblDescriptionTitle"), Label).Text = Request("MenuName")
+                        CType(rptComplaintExam.Controls(0).Controls(0).FindControl("lblDescriptionTitle"), Label).Text = HttpUtility.HtmlEncode(Request("MenuName"))
                     Else
                         lblTitle.InnerText = "Chief Complaint"
                         CType(rptComplaintExam.Controls(0).Controls(0).FindControl("lblDescriptionTitle"), Label).Text = "Chief Complaint"
@@ -619,7 +619,7 @@ Partial Class EMR_ComplaintExam
                             iSlno = iSlno + 1
                             RptRows = DtResult.NewRow
                             RptRows("Slno") = iSlno
-                            RptRows("Desc") = CType(item.FindControl("lblItem"), Label).Text
+                            RptRows("Desc") = HttpUtility.HtmlDecode(CType(item.FindControl("lblItem"), Label).Text)
                             RptRows("ItemSlno") = CType(item.FindControl("txtItemSlno"), HtmlInputHidden).Value
                             RptRows("Period") = CType(item.FindControl("txtPeriod"), HtmlInputText).Value
                             RptRows("PeriodType") = CType(item.FindControl("cmbPeriodType"), HtmlSelect).SelectedIndex
@@ -640,7 +640,7 @@ Partial Class EMR_ComplaintExam
                     iSlno = iSlno + 1
                     RptRows = DtResult.NewRow
                     RptRows("Slno") = iSlno
-                    RptRows("Desc") = CType(item.FindControl("lblItem"), Label).Text
+                    RptRows("Desc") = HttpUtility.HtmlDecode(CType(item.FindControl("lblItem"), Label).Text)
                     RptRows("ItemSlno") = CType(item.FindControl("txtItemSlno"), HtmlInputHidden).Value
                     RptRows("Period") = CType(item.FindControl("txtPeriod"), HtmlInputText).Value
                     RptRows("PeriodType") = CType(item.FindControl("cmbPeriodType"), HtmlSelect).SelectedIndex
@@ -739,7 +739,7 @@ Partial Class EMR_ComplaintExam
                         RptDtRow = RptDt.NewRow
                         icount = icount + 1
                         RptDtRow("SlNo") = icount
-                        RptDtRow("Desc") = CType(rptInput.Items(iIndex).FindControl("lblItem"), Label).Text
+                        RptDtRow("Desc") = HttpUtility.HtmlDecode(CType(rptInput.Items(iIndex).FindControl("lblItem"), Label).Text)
                         If CType(rptInput.Items(iIndex).FindControl("txtItemSlno"), HtmlInputHidden).Value.Trim.Length > 0 Then
                             RptDtRow("ItemSlno") = CType(rptInput.Items(iIndex).FindControl("txtItemSlno"), HtmlInputHidden).Value.Trim
                         Else
@@ -816,7 +816,7 @@ Partial Class EMR_ComplaintExam
                             RptDtRow = RptDt.NewRow
                             icount = icount + 1
                             RptDtRow("SlNo") = icount
-                            RptDtRow("Desc") = CType(rptInput.Items(iIndex).FindControl("lblItem"), Label).Text
+                            RptDtRow("Desc") = HttpUtility.HtmlDecode(CType(rptInput.Items(iIndex).FindControl("lblItem"), Label).Text)
                             If CType(rptInput.Items(iIndex).FindControl("txtItemSlno"), HtmlInputHidden).Value.Trim.Length > 0 Then
                                 RptDtRow("ItemSlno") = CType(rptInput.Items(iIndex).FindControl("txtItemSlno"), HtmlInputHidden).Value.Trim
                             Else
@@ -1006,7 +1006,7 @@ Partial Class EMR_ComplaintExam
                 If dtocomplaints.Period > 0 Then
                     dtocomplaints.PeriodType = CType(item.FindControl("cmbPeriodType"), HtmlSelect).SelectedIndex
                 End If
-                dtocomplaints.Description = CType(item.FindControl("lblItem"), Label).Text
+                dtocomplaints.Description = HttpUtility.HtmlDecode(CType(item.FindControl("lblItem"), Label).Text)
                 dtocomplaints.Remarks = CType(item.FindControl("txtDetails"), HtmlTextArea).Value
                 If Request("NonMandatory") = "Y" Then
                     If Not CType(item.FindControl("txtDetails"), HtmlTextArea).Value = String.Empty Then

@@ -10,7 +10,7 @@ Public Class PageJobTests
         Db.Exec("INSERT INTO emr_doctor_item (docode, edn_slno, favourite) VALUES ('D1', 1, 'Y'), ('D1', 2, 'Y')")
         Db.Exec("INSERT INTO op_consultation (visit_slno, pt_no, docode, visit_date) VALUES ('V1', 'P1', 'D1', '2026-12-15'), ('V0', 'P1', 'D1', '2026-11-01')")
         Db.Exec("INSERT INTO emr_complaint (opn_key, item_type, line_no, serial_no, description, period, period_type, remarks) VALUES " &
-                "(1, 1, 1, 1, 'Fever', 2, 2, 'since monday'), (2, 1, 1, 3, 'Headache', 1, 4, 'last month')")
+                "(1, 1, 1, 1, 'Fever', 2, 2, 'since monday & tuesday'), (2, 1, 1, 3, 'Headache & nausea', 1, 4, 'last month & today')")
         Db.Exec("INSERT INTO vitals (pt_no, ent_date, username, temperature, pulse, spo2) VALUES ('P1', '2026-12-15 09:30', 'nurse one', 38.5, 96, 97), ('P1', '2026-12-15 11:00', NULL, 37.9, 0, 0)")
         Dim Page As New Browser
         Page.Open("1")
@@ -19,10 +19,13 @@ Public Class PageJobTests
         Assert.Contains(">Cough</label>", Page.Html)
         Assert.DoesNotContain(">Headache</label>", Page.Html)
         Assert.Equal({"Fever"}, Page.Rows())
-        Assert.Equal("since monday", Page.Fields()(Page.Name("txtDetails")))
+        Assert.Equal("since monday & tuesday", Page.Fields()(Page.Name("txtDetails")))
+        Assert.Contains(">since monday &amp; tuesday</textarea>", Page.Html)
         Assert.Equal("2", Page.Fields()(Page.Name("cmbPeriodType")))
-        Assert.Matches("id=""divPrevious_Entries""[\s\S]*Headache[\s\S]*last month", Page.Html)
+        Assert.Matches("id=""divPrevious_Entries""[\s\S]*Headache &amp; nausea[\s\S]*last month &amp; today", Page.Html)
         Assert.Matches("id=""divVitals""[\s\S]*37\.9[\s\S]*38\.5[\s\S]*By Nurse One", Page.Html)
+        Page.Open("7&MenuName=Notes+%26+plans")
+        Assert.Matches("lblDescriptionTitle""[^>]*>Notes &amp; plans<", Page.Html)
     End Sub
 
     <Fact>
@@ -70,6 +73,10 @@ Public Class PageJobTests
         Page.Click("imgAdd", 0, New Dictionary(Of String, String) From {{Page.Name("txtFootDesc"), "Fever"}, {Page.Name("txtFootItemSerial"), "1"}})
         Assert.Contains("ShowError('Warning','Item already added')", Page.Html)
         Assert.Equal({"Fever"}, Page.Rows())
+        Page.Click("imgAdd", 0, New Dictionary(Of String, String) From {{Page.Name("txtFootDesc"), "Pain & swelling"}, {Page.Name("txtFootItemSerial"), ""}})
+        Page.PostBack("chkItems$1", New Dictionary(Of String, String) From {{"chkItems$1", "2"}})
+        Assert.Equal({"Fever", "Pain & swelling", "Cough"}, Page.Rows())
+        Assert.Contains(">Pain &amp; swelling<", Page.Html)
     End Sub
 
     <Fact>

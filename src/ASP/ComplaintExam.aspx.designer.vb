@@ -363,7 +363,7 @@ Namespace ASP
         Public Sub __DataBinding__control10(ByVal sender As Object, ByVal e As System.EventArgs)
             Dim target As Label = CType(sender, Label)
             Dim Container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
-            target.Text = Convert.ToString(Container.DataItem("Desc"), CultureInfo.CurrentCulture)
+            target.Text = HttpUtility.HtmlEncode(Convert.ToString(Container.DataItem("Desc"), CultureInfo.CurrentCulture))
         End Sub
 
         <DebuggerNonUserCode()>
@@ -483,7 +483,7 @@ Namespace ASP
         Public Sub __DataBind__control21(ByVal sender As Object, ByVal e As System.EventArgs)
             Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
             Dim Container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
-            target.SetDataBoundString(0, Convert.ToString(Container.DataItem("Details"), CultureInfo.CurrentCulture))
+            target.SetDataBoundString(0, HttpUtility.HtmlEncode(Convert.ToString(Container.DataItem("Details"), CultureInfo.CurrentCulture)))
         End Sub
 
         <DebuggerNonUserCode()>
@@ -1410,7 +1410,7 @@ Namespace ASP
             Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
             Dim Container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.SetDataBoundString(0, Convert.ToString(Container.ItemIndex + 1, CultureInfo.CurrentCulture))
-            target.SetDataBoundString(1, Convert.ToString(Container.DataItem("DESCRIPTION"), CultureInfo.CurrentCulture))
+            target.SetDataBoundString(1, HttpUtility.HtmlEncode(Convert.ToString(Container.DataItem("DESCRIPTION"), CultureInfo.CurrentCulture)))
             target.SetDataBoundString(2, Convert.ToString(Container.DataItem("EditDate"), CultureInfo.CurrentCulture))
             target.SetDataBoundString(3, Convert.ToString(IIf(Container.DataItem("PERIOD") <> "0", Container.DataItem("PERIOD"), ""), CultureInfo.CurrentCulture))
         End Sub
@@ -1453,7 +1453,7 @@ Namespace ASP
         Public Sub __DataBind__control80(ByVal sender As Object, ByVal e As System.EventArgs)
             Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
             Dim Container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
-            target.SetDataBoundString(0, Convert.ToString(Container.DataItem("REMARKS"), CultureInfo.CurrentCulture))
+            target.SetDataBoundString(0, HttpUtility.HtmlEncode(Convert.ToString(Container.DataItem("REMARKS"), CultureInfo.CurrentCulture)))
         End Sub
 
         <DebuggerNonUserCode()>
