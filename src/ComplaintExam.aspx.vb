@@ -966,6 +966,9 @@ Partial Class EMR_ComplaintExam
             rptComplaintExam_ItemCommand(btnAdd, myRepeaterEventArgs)
             If ViewState("Added") = "Y" Then
                 ViewState("Added") = ""
+                If Request("AddSave") <> "Y" Then
+                    Save()
+                End If
             End If
         Else
             Save()

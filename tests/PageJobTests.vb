@@ -98,6 +98,10 @@ Public Class PageJobTests
         Assert.Contains("ShowSuccess();NextPage();", Page.Html)
         Assert.Equal({"V1|P1|D1|15/12/2026 00:00:00|U1|N"}, Db.Query("SELECT visit_slno, pt_no, docode, to_char(visit_date, 'DD/MM/YYYY HH24:MI:SS'), usercode, followup_visit FROM op_consultation"))
         Assert.Equal({"1|1|Fever|3|2|evenings"}, Db.Query("SELECT item_type, serial_no, description, period, period_type, remarks FROM emr_complaint"))
+        Page.Open("1")
+        Page.PostBack("btSave", New Dictionary(Of String, String) From {{Page.Name("txtFootDesc"), "Cough & cold"}, {Page.Name("txtFootItemSerial"), "2"}, {Page.Name("txtFootItemDesc"), "at night"}})
+        Assert.Contains("ShowSuccess();NextPage();", Page.Html)
+        Assert.Equal({"1|Fever|evenings", "2|Cough & cold|at night"}, Db.Query("SELECT serial_no, description, remarks FROM emr_complaint ORDER BY line_no"))
     End Sub
 
     <Fact>
