@@ -506,8 +506,7 @@ Namespace ASP
         Public Sub __DataBinding__control20(ByVal sender As Object, ByVal e As System.EventArgs)
             Dim target As HtmlTextArea = CType(sender, HtmlTextArea)
             Dim Container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
-            Dim templateType As Object = If(Not IsDBNull(Container.DataItem("ItemSlno")), If(Container.DataItem("ItemSlno") <> "", "EDNSLNO_" & Container.DataItem("ItemSlno"), ""), "")
-            CType(target, IAttributeAccessor).SetAttribute("data-templtype", Convert.ToString(templateType, CultureInfo.CurrentCulture))
+            CType(target, IAttributeAccessor).SetAttribute("data-templtype", Convert.ToString(If(Not IsDBNull(Container.DataItem("ItemSlno")), If(Container.DataItem("ItemSlno") <> "", "EDNSLNO_" & Container.DataItem("ItemSlno"), ""), ""), CultureInfo.CurrentCulture))
         End Sub
 
         <DebuggerNonUserCode()>
@@ -653,7 +652,7 @@ Namespace ASP
             ctrl.TemplateControl = Me
             ctrl.ApplyStyleSheetSkin(Me)
             ctrl.ID = "imgDelete"
-            ctrl.TabIndex = CShort(-1)
+            ctrl.TabIndex = -1
             CType(ctrl, IAttributeAccessor).SetAttribute("Style", "padding: 0px")
             ctrl.CssClass = "NewButton"
             ctrl.ImageUrl = "../Img/boxclose.png"
